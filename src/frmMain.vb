@@ -38,7 +38,7 @@ Public Class frmMain
                     Logger32TextBoxhWnd = m.LParam           ' This is the window to send messages to Logger32 TextBox window
 
                 Case 99 ' Logger32 reports radio selection
-                    RadioInUse = "Using Radio " & m.LParam
+                    RadioInUse = "Using Radio " & m.LParam.ToString()
                 Case 100 ' Use Logger32 radio
                 Case 101 ' Release L32 control
                 Case 105
@@ -162,7 +162,7 @@ Public Class frmMain
 
     Public Sub LogIn()
 
-        WebBrowser1.Navigate("https://hamqth.com/xml.php?u=" & userName & "&p=" & passWord)
+        WebBrowser1.Navigate(My.Settings.HamQTHUrl & "?u=" & userName & "&p=" & passWord)
     End Sub
 
     Private Sub frmMain_FormClosed(eventSender As Object, eventArgs As FormClosedEventArgs) Handles MyBase.FormClosed
@@ -338,7 +338,7 @@ Public Class frmMain
         callString = "callsign=" & strCall 'return results for a specific callsign as it appears in database 
         TextBox1.Text = ""
 
-        WebBrowser1.Navigate("https://hamqth.com/xml.php?id=" & idString & "&" & callString & "&prg=TOUR_PROGRAM_NAME")
+        WebBrowser1.Navigate(My.Settings.HamQTHUrl & "?id=" & idString & "&" & callString & "&prg=TOUR_PROGRAM_NAME")
 
     End Sub
 

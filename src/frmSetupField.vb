@@ -1,0 +1,2 @@
+Public Class frmSetupField
+End Class
