@@ -279,10 +279,11 @@ Public Class frmMain
                     posCall = 20
                     strCall = Mid(RichTextBox1.Text, posCall, lenCall)
                 End If
-                frmLookup.Label2.Enabled = True
-                frmLookup.Label2.BackColor = Color.LightGreen
                 flagUpdate = True
                 Search()
+                ' After Search, whose allClear turns the update mark brown again.
+                frmLookup.Label2.Enabled = True
+                frmLookup.Label2.BackColor = Color.LightGreen
 
             End If
         End If

@@ -36,6 +36,7 @@ Friend Class Engine
     End Function
 
     Public Overrides Function Invoke(msg As IMessage) As IMessage
+        If TypeOf msg Is Activation.IConstructionCallMessage Then Return New ConstructionResponse(Nothing, Nothing)
         Dim [call] = CType(msg, IMethodCallMessage)
         Dim returns = CType([call].MethodBase, Reflection.MethodInfo).ReturnType
         Dim result As Object = Nothing
