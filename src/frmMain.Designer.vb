@@ -220,7 +220,6 @@ Partial Class frmMain
         '
         Me.ToolStripMenuItem1.Checked = My.MySettings.Default.ShowAll
         Me.ToolStripMenuItem1.CheckOnClick = True
-        Me.ToolStripMenuItem1.CheckState = System.Windows.Forms.CheckState.Checked
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(237, 22)
         Me.ToolStripMenuItem1.Text = "Show all fields"

@@ -49,13 +49,17 @@ Public Module Program
         Main.Invoke(action)
     End Sub
 
-    Public Sub Wait(condition As Func(Of Boolean), Optional seconds As Integer = 15)
-        Dim until = Date.Now.AddSeconds(seconds)
-        Do Until [On](condition)
-            Assert.True(Date.Now < until, "timed out; status " & [On](Function() Main.Label4.Text & "/" & Main.Label7.Text & "/" & Connected & "/" & Logger32TextBoxhWnd.ToString() & "/" & Main.TextBox1.Text & "/" & String.Join(",", AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetName().Name)) & "/" & AppDomain.CurrentDomain.BaseDirectory))
+    Public Sub Wait(condition As Func(Of Boolean))
+        Dim until = Date.Now.AddSeconds(15)
+        Do Until condition()
+            Assert.True(Date.Now < until, "timed out; status " & Status())
             Threading.Thread.Sleep(50)
         Loop
     End Sub
+
+    Public Function Status() As String
+        Return [On](Function() Main.Label4.Text)
+    End Function
 
     Public Function Shown(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
@@ -65,6 +69,10 @@ Public Module Program
     Public Function Logger32(Of T)(look As Func(Of Logger32Stub.Logger32, T)) As T
         Dim window = Shown(Of Logger32Stub.Logger32)()
         Return CType(window.Invoke(look, window), T)
+    End Function
+
+    Public Function Logger32Log() As String
+        Return Logger32(Function(l) String.Join(vbLf, l.Log.Items.Cast(Of String)))
     End Function
 
     ' Logger32 sends text to the program's text box, then posts wParam (109 asks for a search).
@@ -79,6 +87,6 @@ Public Module Program
     End Sub
 
     Public Sub LoggedIn()
-        Wait(Function() Main.Label4.Text = "waiting for lookup" And Connected And Logger32TextBoxhWnd <> IntPtr.Zero)
+        Wait(Function() Status() = "waiting for lookup" And Connected And Logger32TextBoxhWnd <> IntPtr.Zero)
     End Sub
 End Module
