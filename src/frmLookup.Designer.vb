@@ -182,7 +182,7 @@ Partial Class frmLookup
         'Label26
         '
         Me.Label26.ForeColor = System.Drawing.Color.Blue
-        Me.Label26.Location = New System.Drawing.Point(4, 136)
+        Me.Label26.Location = New System.Drawing.Point(4, 158)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(62, 18)
         Me.Label26.TabIndex = 14
@@ -191,7 +191,7 @@ Partial Class frmLookup
         'Label10
         '
         Me.Label10.Font = My.MySettings.Default.LookupWindowFont
-        Me.Label10.Location = New System.Drawing.Point(68, 136)
+        Me.Label10.Location = New System.Drawing.Point(68, 158)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(78, 18)
         Me.Label10.TabIndex = 15
@@ -200,7 +200,7 @@ Partial Class frmLookup
         'Label33
         '
         Me.Label33.ForeColor = System.Drawing.Color.Blue
-        Me.Label33.Location = New System.Drawing.Point(150, 136)
+        Me.Label33.Location = New System.Drawing.Point(150, 158)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(60, 18)
         Me.Label33.TabIndex = 16
@@ -209,7 +209,7 @@ Partial Class frmLookup
         'Label11
         '
         Me.Label11.Font = My.MySettings.Default.LookupWindowFont
-        Me.Label11.Location = New System.Drawing.Point(212, 136)
+        Me.Label11.Location = New System.Drawing.Point(212, 158)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(84, 18)
         Me.Label11.TabIndex = 17
@@ -217,7 +217,7 @@ Partial Class frmLookup
         '
         'Label28
         '
-        Me.Label28.Location = New System.Drawing.Point(4, 154)
+        Me.Label28.Location = New System.Drawing.Point(4, 174)
         Me.Label28.Name = "Label28"
         Me.Label28.Size = New System.Drawing.Size(62, 18)
         Me.Label28.TabIndex = 18
@@ -225,7 +225,7 @@ Partial Class frmLookup
         '
         'Label29
         '
-        Me.Label29.Location = New System.Drawing.Point(68, 154)
+        Me.Label29.Location = New System.Drawing.Point(68, 174)
         Me.Label29.Name = "Label29"
         Me.Label29.Size = New System.Drawing.Size(78, 18)
         Me.Label29.TabIndex = 19
@@ -233,7 +233,7 @@ Partial Class frmLookup
         '
         'Label30
         '
-        Me.Label30.Location = New System.Drawing.Point(150, 154)
+        Me.Label30.Location = New System.Drawing.Point(150, 174)
         Me.Label30.Name = "Label30"
         Me.Label30.Size = New System.Drawing.Size(60, 18)
         Me.Label30.TabIndex = 20
@@ -241,7 +241,7 @@ Partial Class frmLookup
         '
         'Label31
         '
-        Me.Label31.Location = New System.Drawing.Point(212, 154)
+        Me.Label31.Location = New System.Drawing.Point(212, 174)
         Me.Label31.Name = "Label31"
         Me.Label31.Size = New System.Drawing.Size(84, 18)
         Me.Label31.TabIndex = 21
@@ -249,7 +249,7 @@ Partial Class frmLookup
         '
         'LinkLabel1
         '
-        Me.LinkLabel1.Location = New System.Drawing.Point(4, 172)
+        Me.LinkLabel1.Location = New System.Drawing.Point(4, 190)
         Me.LinkLabel1.Name = "LinkLabel1"
         Me.LinkLabel1.Size = New System.Drawing.Size(292, 18)
         Me.LinkLabel1.TabIndex = 22
@@ -257,7 +257,7 @@ Partial Class frmLookup
         '
         'LinkLabel2
         '
-        Me.LinkLabel2.Location = New System.Drawing.Point(4, 190)
+        Me.LinkLabel2.Location = New System.Drawing.Point(4, 206)
         Me.LinkLabel2.Name = "LinkLabel2"
         Me.LinkLabel2.Size = New System.Drawing.Size(292, 18)
         Me.LinkLabel2.TabIndex = 23
@@ -267,7 +267,7 @@ Partial Class frmLookup
         '
         Me.Label13.BackColor = System.Drawing.Color.Maroon
         Me.Label13.ForeColor = System.Drawing.Color.White
-        Me.Label13.Location = New System.Drawing.Point(4, 208)
+        Me.Label13.Location = New System.Drawing.Point(4, 222)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(44, 18)
         Me.Label13.TabIndex = 24
@@ -278,7 +278,7 @@ Partial Class frmLookup
         '
         Me.Label14.BackColor = System.Drawing.Color.Maroon
         Me.Label14.ForeColor = System.Drawing.Color.White
-        Me.Label14.Location = New System.Drawing.Point(50, 208)
+        Me.Label14.Location = New System.Drawing.Point(50, 222)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(44, 18)
         Me.Label14.TabIndex = 25
@@ -289,7 +289,7 @@ Partial Class frmLookup
         '
         Me.Label15.BackColor = System.Drawing.Color.Maroon
         Me.Label15.ForeColor = System.Drawing.Color.White
-        Me.Label15.Location = New System.Drawing.Point(96, 208)
+        Me.Label15.Location = New System.Drawing.Point(96, 222)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(44, 18)
         Me.Label15.TabIndex = 26
@@ -298,7 +298,7 @@ Partial Class frmLookup
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(150, 208)
+        Me.Label18.Location = New System.Drawing.Point(150, 222)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(146, 18)
         Me.Label18.TabIndex = 27

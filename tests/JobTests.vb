@@ -166,11 +166,24 @@ Public Class JobTests
                     item.PerformClick()
                 Next
             End Sub)
+        Main.BeginInvoke(New Action(AddressOf Main.ToolStripMenuItem2.PerformClick))
+        Dim dialog As Form = Nothing
+        Wait(Function()
+                 dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible And f.Text = "Font")
+                 Return dialog IsNot Nothing
+             End Function)
+        dialog.Invoke(New Action(Sub()
+                                     For Each list In dialog.Controls.OfType(Of ListBox)
+                                         If list.FindStringExact("12") >= 0 Then list.SelectedIndex = list.FindStringExact("12")
+                                     Next
+                                     dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                 End Sub))
         [Stop]()
         Wait(Function() Logger32Log().EndsWith("wParam 4 lParam 0"))
         Start()
         LoggedIn()
         Assert.Equal({True, True, False, True, True}, [On](Function() {Main.AlwaysShowLookupWindowToolStripMenuItem.Checked, Main.AutoTransferToolStripMenuItem.Checked, Main.ToolStripMenuItem1.Checked, Main.OverWriteOnLogbookUpdateToolStripMenuItem.Checked, Shown(Of frmLookup)() IsNot Nothing}))
         Assert.Equal(170, [On](Function() Shown(Of frmLookup).Height))
+        Assert.Equal(12, [On](Function() Shown(Of frmLookup).Label8.Font.Size))
     End Sub
 End Class
