@@ -14,10 +14,10 @@ Public Module Program
     End Function
 
     Public Sub StartService()
-        Service = HamQTH.Service.Start(Port, "n0call", "secret", "stations.xml")
+        Service = HamQTH.Service.Start(Port, "n0call", "secret", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "stations.xml"))
     End Sub
 
-    ' A new start of the program: the settings and shared state it would find after a restart.
+    ' A new start of the program, with Module1's shared state as a new process has it.
     Public Sub Start()
         Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
         LookupHamQTHxml.My.MySettings.Default("HamQTHUrl") = "http://127.0.0.1:" & Port & "/xml.php"
