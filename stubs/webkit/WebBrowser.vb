@@ -1,6 +1,8 @@
 ' Stand-in browser engine for Mono's WebBrowser control, which has none here. With
 ' MONO_BROWSER_ENGINE=webkit the control loads this assembly (mono-webkit) and makes this class.
 ' It fetches a page over HTTP and gives its text as Document.Body.InnerText; it draws nothing.
+' What New makes is an Engine proxy (Maker): a Visual Basic class cannot implement IWebBrowser,
+' one of whose events returns a value.
 <Engine.Maker>
 Public Class WebBrowser
     Inherits ContextBoundObject
@@ -36,6 +38,7 @@ Friend Class Engine
     End Function
 
     Public Overrides Function Invoke(msg As IMessage) As IMessage
+        ' Mono hands the proxy its constructor call too.
         If TypeOf msg Is Activation.IConstructionCallMessage Then Return New ConstructionResponse(Nothing, Nothing)
         Dim [call] = CType(msg, IMethodCallMessage)
         Dim returns = CType([call].MethodBase, Reflection.MethodInfo).ReturnType
