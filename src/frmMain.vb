@@ -23,7 +23,7 @@ Public Class frmMain
                         ' handle Logger32 gets.
                         PostMessage(Logger32Window, L32Msg, 2, RichTextBox1.Handle)  ' Send Logger32 my TextBox handle (RichTextBox1)
 
-                        PostMessage(Logger32Window, L32Msg, 3, 0)               ' Send Logger32 my MAIN window handle 
+                        PostMessage(Logger32Window, L32Msg, 3, Me.Handle)       ' Send Logger32 my MAIN window handle 
                         PostMessage(Logger32Window, L32Msg, 29, 0)               ' Tell Logger32 I can handle ADIF
 
                         ' Timer2 waits 2000 ms and then searches once for any callsign already

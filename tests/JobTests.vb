@@ -56,6 +56,7 @@ Public Class JobTests
         Start()
         LoggedIn()
         Assert.Equal(Logger32(Function(l) l.Incoming.Handle), Logger32TextBoxhWnd)
+        Assert.Contains("Logger32 1 wParam 3 lParam " & [On](Function() Main.Handle).ToString(), Logger32Log())
         Assert.Equal(Color.LightGreen, [On](Function() Main.Label2.BackColor))
         [Stop]()
         Logger32Stub.Logger32.Rejects = 2

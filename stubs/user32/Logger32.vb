@@ -60,7 +60,8 @@ Public Class Logger32
                     End If
                 Case 2 ' the client's text box, for texts sent to it
                     clientText = m.LParam
-                Case 3 ' the client asks for this window's incoming-messages text box
+                Case 3 ' the client's main window, which gets this window's incoming-messages text box
+                    client = m.LParam
                     PostMessage(client, connected, New IntPtr(3), Incoming.Handle)
             End Select
         End If
