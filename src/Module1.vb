@@ -84,13 +84,13 @@ Module Module1
     ''' can be called again later.
     ''' </summary>
     Public Sub connectToLogger32()
-        Dim wName As String
         Dim cName As String
-        wName = Nothing
-        cName = "Logger32"
+        Dim wName As String
+        cName = Nothing
+        wName = "Logger32"
         ' FindWindow takes the class first and the title second, so this matches on the window
         ' title "Logger32", with any class.
-        Logger32Window = FindWindow(wName, cName)
+        Logger32Window = FindWindow(cName, wName)
         With frmMain
             If Logger32Window = 0 Then
                 ' The Windows Forms timer rejects an interval below 1, so isLogger32There must be
@@ -102,10 +102,10 @@ Module Module1
                 ' second time.
                 .Timer.Enabled = False
                 tBuffer = "Logger32 1"
-                cName = "Logger32 1"
+                wName = "Logger32 1"
                 ' Registering the same string always yields the same message ID in every process,
                 ' so both programs agree on it.
-                L32Msg = RegisterWindowMessage(cName)               'GET CODE TO SEND TO Logger32 FOR MESSAGE
+                L32Msg = RegisterWindowMessage(wName)               'GET CODE TO SEND TO Logger32 FOR MESSAGE
                 ' Posting returns without waiting for Logger32 to handle the message; the result
                 ' is not checked.
                 PostMessage(Logger32Window, L32Msg, 1, PostMessageLParam)
